@@ -123,6 +123,7 @@ Public Class ClassMain
     ''' </summary>
     Public WriteOnly Property Display()
         Set(ByVal Value)
+            InitConst()
             frmSetting.DevOpt = mDevOpt
             frmSetting.Display = Value
         End Set
@@ -699,6 +700,8 @@ Public Class ClassMain
     Public Function DisplayForm() As gErr
         Dim functionReturnValue As gErr = gErr.DllPleaseSelect
 
+        InitConst()
+        frmSetting.DevOpt = mDevOpt
         functionReturnValue = frmSetting.DisplayForm()
 
         Return functionReturnValue
@@ -735,7 +738,7 @@ Public Class ClassMain
                     .Err = gErr.MainCheckId
                 Case gOper.ClrStatusOfExtrang
                     .Err = gErr.DllPleaseSelect
-                Case gOper.PresetDll
+                Case gOper.PresetDll, gOper.uUserWork
                     .Err = gErr.DllOk
                 Case Else
                     .Err = gErr.DllAborted
