@@ -6,10 +6,10 @@ Imports System.Windows.Forms
 ''' on the modal settings dialog.
 ''' </summary>
 Public Module Host
-    Public ReadOnly BinPath As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "INI/CONFIG/SFS25FL064P/SFS25FL064P.bin")
+    Public ReadOnly BinPath As String = Path.Combine(
+        Directory.CreateDirectory(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "INI/CONFIG/SFS25FL064P")).FullName, "SFS25FL064P.bin")
 
     Public Function NewMain(ByVal device As CyUSB.CyUSBDevice, Optional ByVal multiDevice As Integer = 2) As ClassDll.ClassMain
-        Directory.CreateDirectory(Path.GetDirectoryName(BinPath))
         Dim main As New ClassDll.ClassMain
         main.UsbDevice = device
         main.MultiDevice = multiDevice
