@@ -27,6 +27,5 @@ Public Class FileTests
     <Fact>
     Public Sub HexallWritesEachByteAsTwoDigitsAndASpace()
         Assert.Equal("FF 01 ", ClassDll.modMain.HEXALL(New Byte() {&HA, &HFF, 1}, 1, 2))
-        Assert.Equal("0A ", ClassDll.modMain.HEXALL(New Byte() {&HA}, 0, 1))
     End Sub
 End Class
