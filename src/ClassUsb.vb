@@ -38,7 +38,8 @@ Public Class ClassUsb
         mue.TimeOut = 5000
         mue.XferMode = XMODE.DIRECT
         mue.XferSize = l
-        If (mue.XferData(d, l) = True) Then
+        BulkWrite = mue.XferData(d, l)
+        If (BulkWrite = True) Then
             BulkWrite = True
             Exit Function
         End If
@@ -54,7 +55,8 @@ Public Class ClassUsb
         mue.TimeOut = 5000
         mue.XferMode = XMODE.DIRECT
         mue.XferSize = l
-        If (mue.XferData(d, l) = True) Then
+        BulkRead = mue.XferData(d, l)
+        If (BulkRead = True) Then
             BulkRead = True
             Exit Function
         End If
@@ -73,7 +75,8 @@ Public Class ClassUsb
         mue.TimeOut = 5000
         mue.XferMode = XMODE.BUFFERED
         mue.XferSize = 64
-        If (mue.XferData(d, 64) = True) Then
+        ParWrite = mue.XferData(d, 64)
+        If (ParWrite = True) Then
             ParWrite = True
             Exit Function
         End If
@@ -86,7 +89,8 @@ Public Class ClassUsb
         mue.TimeOut = 5000
         mue.XferMode = XMODE.BUFFERED
         mue.XferSize = 64
-        If (mue.XferData(d, 64) = True) Then
+        ParRead = mue.XferData(d, 64)
+        If (ParRead = True) Then
             ParRead = True
             Exit Function
         End If
@@ -102,7 +106,8 @@ Public Class ClassUsb
         mue.TimeOut = 5000
         mue.XferMode = XMODE.BUFFERED
         mue.XferSize = 64
-        If (mue.XferData(m_TL_Buff, 64) = True) Then
+        SendComm = mue.XferData(m_TL_Buff, 64)
+        If (SendComm = True) Then
             SendComm = True
             Exit Function
         End If
@@ -131,7 +136,8 @@ Public Class ClassUsb
         mue.TimeOut = 5000
         mue.XferMode = XMODE.BUFFERED
         mue.XferSize = 64
-        If (mue.XferData(m_TL_Buff, 64) = True) Then
+        SendComm = mue.XferData(m_TL_Buff, 64)
+        If (SendComm = True) Then
             SendComm = True
             Exit Function
         End If
@@ -161,7 +167,8 @@ Public Class ClassUsb
         mue.TimeOut = 5000
         mue.XferMode = XMODE.BUFFERED
         mue.XferSize = 64
-        If (mue.XferData(m_TL_Buff, 64) = True) Then
+        SendComm = mue.XferData(m_TL_Buff, 64)
+        If (SendComm = True) Then
             SendComm = True
             Exit Function
         End If
@@ -194,7 +201,8 @@ Public Class ClassUsb
         mue.TimeOut = 5000
         mue.XferMode = XMODE.BUFFERED
         mue.XferSize = 64
-        If (mue.XferData(m_TL_Buff, 64) = True) Then
+        SendComm = mue.XferData(m_TL_Buff, 64)
+        If (SendComm = True) Then
             SendComm = True
             Exit Function
         End If
@@ -228,7 +236,8 @@ Public Class ClassUsb
         mue.TimeOut = 5000
         mue.XferMode = XMODE.BUFFERED
         mue.XferSize = 64
-        If (mue.XferData(m_TL_Buff, 64) = True) Then
+        SendComm = mue.XferData(m_TL_Buff, 64)
+        If (SendComm = True) Then
             SendComm = True
             Exit Function
         End If
@@ -268,7 +277,8 @@ Public Class ClassUsb
         mue.TimeOut = 5000
         mue.XferMode = XMODE.BUFFERED
         mue.XferSize = 64
-        If (mue.XferData(m_TL_Buff, 64) = True) Then
+        SendComm = mue.XferData(m_TL_Buff, 64)
+        If (SendComm = True) Then
             SendComm = True
             Exit Function
         End If
@@ -287,7 +297,8 @@ Public Class ClassUsb
         mue.TimeOut = 5000
         mue.XferMode = XMODE.BUFFERED
         mue.XferSize = 64
-        If (mue.XferData(m_TL_Buff, 64) = True) Then
+        SendComm = mue.XferData(m_TL_Buff, 64)
+        If (SendComm = True) Then
             SendComm = True
             Exit Function
         End If

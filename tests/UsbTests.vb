@@ -63,5 +63,9 @@ Public Class UsbTests
         Assert.Equal(New Byte() {4, &H86, &HA0, 1, 2}, device.Settings(210).Take(5))
         usb.SelectChipCe(gChips.U17, 3)
         Assert.Equal(8, device.Settings(&H50)(4))
+
+        ' A transfer that raises (here a buffer shorter than the length asked) fails.
+        Assert.False(usb.ParWrite(New Byte(9) {}))
+        Assert.False(usb.BulkWrite(New Byte(9) {}, 20, 0))
     End Sub
 End Class
