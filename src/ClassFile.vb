@@ -84,7 +84,7 @@ Public Class ClassFile
             Next
 
             ReDim OutputData(0)
-            DecryptAES(InputData, keyBytes, OutputData)
+            If DecryptAES(InputData, keyBytes, OutputData) = False Then Return False
 
 
             outStr = ""
@@ -116,10 +116,10 @@ Public Class ClassFile
                 For i = 0 To Name.Length - 1
                     writer.WriteStartElement("Setting")
                     writer.WriteStartAttribute("name", String.Empty)
-                    writer.WriteRaw(Name(i))
+                    writer.WriteString(Name(i))
                     writer.WriteEndAttribute()
                     writer.WriteStartAttribute("value", String.Empty)
-                    writer.WriteRaw(Value(i))
+                    writer.WriteString(Value(i))
                     writer.WriteEndAttribute()
                     writer.WriteEndElement()
                 Next
@@ -135,13 +135,13 @@ Public Class ClassFile
 
     End Function
     Public Function ReadXml(ByVal FileName As String, ByRef Name() As String, ByRef Value() As String) As Boolean
-        Dim xtrForRead As XmlTextReader
+        Dim xtrForRead As XmlTextReader = Nothing
         Dim i As Int64
         Try
-            xtrForRead = New Xml.XmlTextReader(FileName)
-            xtrForRead.XmlResolver = Nothing
-            xtrForRead.WhitespaceHandling = Xml.WhitespaceHandling.None
             For i = 0 To Name.Length - 1
+                xtrForRead = New Xml.XmlTextReader(FileName)
+                xtrForRead.XmlResolver = Nothing
+                xtrForRead.WhitespaceHandling = Xml.WhitespaceHandling.None
                 While xtrForRead.Read()
                     If xtrForRead.Name = "Setting" Then
                         xtrForRead.MoveToAttribute("name")
@@ -152,16 +152,17 @@ Public Class ClassFile
                         End If
                     End If
                 End While
+                xtrForRead.Close()
             Next
-            xtrForRead.Close()
             Return True
         Catch ex As Exception
+            If xtrForRead IsNot Nothing Then xtrForRead.Close()
             Return False
         End Try
     End Function
 
     Public Function ReadXmlOne(ByVal FileName As String, ByVal Name As String, ByRef Value As String) As Boolean
-        Dim xtrForRead As XmlTextReader
+        Dim xtrForRead As XmlTextReader = Nothing
 
         Try
             xtrForRead = New Xml.XmlTextReader(FileName)
@@ -187,6 +188,7 @@ Public Class ClassFile
             xtrForRead.Close()
             Return True
         Catch ex As Exception
+            If xtrForRead IsNot Nothing Then xtrForRead.Close()
             Return False
         End Try
     End Function

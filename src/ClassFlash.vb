@@ -98,6 +98,7 @@ Public Class ClassFlash
                 File.Delete(gFile.FileBin)
             End If
             My.Computer.FileSystem.WriteAllBytes(gFile.FileBin, setting.SrByte, False)
+            SaveOption = True
         Catch ex As Exception
             Return (False)
         End Try

@@ -22,6 +22,12 @@ Public Class FileTests
         Assert.Equal("3V3", one)
         Assert.True(files.ReadXmlOne(xml, "Missing", one))
         Assert.Equal("", one)
+
+        ' Names asked in another order than the file's, and text that XML escapes.
+        Assert.True(files.WriteXml(xml, {"Speed", "Vcc"}, {"fast", "3v3 & <5v>"}))
+        Dim reversed(1) As String
+        Assert.True(files.ReadXml(xml, {"vcc", "speed"}, reversed))
+        Assert.Equal({"3V3 & <5V>", "FAST"}, reversed)
     End Sub
 
     <Fact>
