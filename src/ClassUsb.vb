@@ -40,7 +40,6 @@ Public Class ClassUsb
         mue.XferSize = l
         BulkWrite = mue.XferData(d, l)
         If (BulkWrite = True) Then
-            BulkWrite = True
             Exit Function
         End If
         mue.Reset()
@@ -57,7 +56,6 @@ Public Class ClassUsb
         mue.XferSize = l
         BulkRead = mue.XferData(d, l)
         If (BulkRead = True) Then
-            BulkRead = True
             Exit Function
         End If
         mue.Reset()
@@ -77,7 +75,6 @@ Public Class ClassUsb
         mue.XferSize = 64
         ParWrite = mue.XferData(d, 64)
         If (ParWrite = True) Then
-            ParWrite = True
             Exit Function
         End If
         ParWrite = False
@@ -91,7 +88,6 @@ Public Class ClassUsb
         mue.XferSize = 64
         ParRead = mue.XferData(d, 64)
         If (ParRead = True) Then
-            ParRead = True
             Exit Function
         End If
         ParRead = False
@@ -108,7 +104,6 @@ Public Class ClassUsb
         mue.XferSize = 64
         SendComm = mue.XferData(m_TL_Buff, 64)
         If (SendComm = True) Then
-            SendComm = True
             Exit Function
         End If
         SendComm = False
@@ -138,7 +133,6 @@ Public Class ClassUsb
         mue.XferSize = 64
         SendComm = mue.XferData(m_TL_Buff, 64)
         If (SendComm = True) Then
-            SendComm = True
             Exit Function
         End If
         SendComm = False
@@ -169,7 +163,6 @@ Public Class ClassUsb
         mue.XferSize = 64
         SendComm = mue.XferData(m_TL_Buff, 64)
         If (SendComm = True) Then
-            SendComm = True
             Exit Function
         End If
         SendComm = False
@@ -203,7 +196,6 @@ Public Class ClassUsb
         mue.XferSize = 64
         SendComm = mue.XferData(m_TL_Buff, 64)
         If (SendComm = True) Then
-            SendComm = True
             Exit Function
         End If
         SendComm = False
@@ -238,7 +230,6 @@ Public Class ClassUsb
         mue.XferSize = 64
         SendComm = mue.XferData(m_TL_Buff, 64)
         If (SendComm = True) Then
-            SendComm = True
             Exit Function
         End If
         SendComm = False
@@ -279,7 +270,6 @@ Public Class ClassUsb
         mue.XferSize = 64
         SendComm = mue.XferData(m_TL_Buff, 64)
         If (SendComm = True) Then
-            SendComm = True
             Exit Function
         End If
         SendComm = False
@@ -299,7 +289,6 @@ Public Class ClassUsb
         mue.XferSize = 64
         SendComm = mue.XferData(m_TL_Buff, 64)
         If (SendComm = True) Then
-            SendComm = True
             Exit Function
         End If
         SendComm = False
