@@ -6,17 +6,17 @@ Imports System.Xml
 Public Class ClassFile
     Public Function EncryptAES(ByRef InData() As Byte, ByVal Key16B() As Byte, ByRef OutData() As Byte) As Boolean
         Try
-            Dim Ck As New RijndaelManaged()
-            Dim Huihe As CryptoStream
-            Dim Mstrt As New MemoryStream()
-            Ck.Key = Key16B
-            Ck.IV = Key16B
-            Huihe = New CryptoStream(Mstrt, Ck.CreateEncryptor(), CryptoStreamMode.Write)
-            Huihe.Write(InData, 0, InData.Length)
-            Huihe.FlushFinalBlock()
-            OutData = Mstrt.ToArray
-            Huihe.Close()
-            Mstrt.Close()
+            Dim rijndael As New RijndaelManaged()
+            Dim cryptStream As CryptoStream
+            Dim memStream As New MemoryStream()
+            rijndael.Key = Key16B
+            rijndael.IV = Key16B
+            cryptStream = New CryptoStream(memStream, rijndael.CreateEncryptor(), CryptoStreamMode.Write)
+            cryptStream.Write(InData, 0, InData.Length)
+            cryptStream.FlushFinalBlock()
+            OutData = memStream.ToArray
+            cryptStream.Close()
+            memStream.Close()
             Return True
         Catch ex As Exception
             Return False
@@ -24,19 +24,19 @@ Public Class ClassFile
     End Function
 
     Public Function DecryptAES(ByRef InData() As Byte, ByVal Key16B() As Byte, ByRef OutData() As Byte) As Boolean
-        Dim Huihe As CryptoStream
-        Dim Mstrt As IO.MemoryStream
+        Dim cryptStream As CryptoStream
+        Dim memStream As IO.MemoryStream
         Try
-            Dim Ck As New RijndaelManaged()
-            Ck.Key = Key16B
-            Ck.IV = Key16B
-            Mstrt = New IO.MemoryStream()
-            Huihe = New CryptoStream(Mstrt, Ck.CreateDecryptor(), CryptoStreamMode.Write)
-            Huihe.Write(InData, 0, InData.Length)
-            Huihe.FlushFinalBlock()
-            OutData = Mstrt.ToArray
-            Huihe.Close()
-            Mstrt.Close()
+            Dim rijndael As New RijndaelManaged()
+            rijndael.Key = Key16B
+            rijndael.IV = Key16B
+            memStream = New IO.MemoryStream()
+            cryptStream = New CryptoStream(memStream, rijndael.CreateDecryptor(), CryptoStreamMode.Write)
+            cryptStream.Write(InData, 0, InData.Length)
+            cryptStream.FlushFinalBlock()
+            OutData = memStream.ToArray
+            cryptStream.Close()
+            memStream.Close()
             Return True
         Catch ex As Exception
             Return False
