@@ -3,20 +3,20 @@ Imports System.Threading
 Imports Up818.Report
 
 Public Class ClassUsb
-    'Buking end porint
-    Dim mue As CyBulkEndPoint
+    'Bulk endpoint
+    Dim mEndPoint As CyBulkEndPoint
     'Usb device
-    Dim mud As CyUSBDevice = Nothing
+    Dim mUsbDevice As CyUSBDevice = Nothing
     Dim mDevOpt As gDeviceOptionStructure = Nothing
     ''' <summary>
     ''' Transfers return False while this is Nothing, so set it before any call.
     ''' </summary>
     Property UsbDevice()
         Get
-            Return mud
+            Return mUsbDevice
         End Get
         Set(ByVal value)
-            mud = value
+            mUsbDevice = value
         End Set
     End Property
     Property DevOpt()
@@ -33,32 +33,32 @@ Public Class ClassUsb
     ''' </summary>
     Function BulkWrite(ByVal d() As Byte, ByVal l As Long, ByVal t As Long) As Boolean
         On Error Resume Next
-        If mud Is Nothing Then Return (False)
-        mue = mud.EndPointOf(2)
-        mue.TimeOut = 5000
-        mue.XferMode = XMODE.DIRECT
-        mue.XferSize = l
-        BulkWrite = mue.XferData(d, l)
+        If mUsbDevice Is Nothing Then Return (False)
+        mEndPoint = mUsbDevice.EndPointOf(2)
+        mEndPoint.TimeOut = 5000
+        mEndPoint.XferMode = XMODE.DIRECT
+        mEndPoint.XferSize = l
+        BulkWrite = mEndPoint.XferData(d, l)
         If (BulkWrite = True) Then
             Exit Function
         End If
-        mue.Reset()
+        mEndPoint.Reset()
         SendComm(0)
         BulkWrite = False
     End Function
     Function BulkRead(ByRef d() As Byte, ByVal l As Long, ByVal t As Long) As Boolean
         On Error Resume Next
-        If mud Is Nothing Then Return (False)
+        If mUsbDevice Is Nothing Then Return (False)
         ' Bulk reads come in on endpoint &H86.
-        mue = mud.EndPointOf(&H86)
-        mue.TimeOut = 5000
-        mue.XferMode = XMODE.DIRECT
-        mue.XferSize = l
-        BulkRead = mue.XferData(d, l)
+        mEndPoint = mUsbDevice.EndPointOf(&H86)
+        mEndPoint.TimeOut = 5000
+        mEndPoint.XferMode = XMODE.DIRECT
+        mEndPoint.XferSize = l
+        BulkRead = mEndPoint.XferData(d, l)
         If (BulkRead = True) Then
             Exit Function
         End If
-        mue.Reset()
+        mEndPoint.Reset()
         SendComm(0)
         BulkRead = False
     End Function
@@ -68,12 +68,12 @@ Public Class ClassUsb
     ''' </summary>
     Function ParWrite(ByVal d() As Byte) As Boolean
         On Error Resume Next
-        If mud Is Nothing Then Return (False)
-        mue = mud.EndPointOf(1)
-        mue.TimeOut = 5000
-        mue.XferMode = XMODE.BUFFERED
-        mue.XferSize = 64
-        ParWrite = mue.XferData(d, 64)
+        If mUsbDevice Is Nothing Then Return (False)
+        mEndPoint = mUsbDevice.EndPointOf(1)
+        mEndPoint.TimeOut = 5000
+        mEndPoint.XferMode = XMODE.BUFFERED
+        mEndPoint.XferSize = 64
+        ParWrite = mEndPoint.XferData(d, 64)
         If (ParWrite = True) Then
             Exit Function
         End If
@@ -81,12 +81,12 @@ Public Class ClassUsb
     End Function
     Function ParRead(ByRef d() As Byte) As Boolean
         On Error Resume Next
-        If mud Is Nothing Then Return (False)
-        mue = mud.EndPointOf(&H81)
-        mue.TimeOut = 5000
-        mue.XferMode = XMODE.BUFFERED
-        mue.XferSize = 64
-        ParRead = mue.XferData(d, 64)
+        If mUsbDevice Is Nothing Then Return (False)
+        mEndPoint = mUsbDevice.EndPointOf(&H81)
+        mEndPoint.TimeOut = 5000
+        mEndPoint.XferMode = XMODE.BUFFERED
+        mEndPoint.XferSize = 64
+        ParRead = mEndPoint.XferData(d, 64)
         If (ParRead = True) Then
             Exit Function
         End If
@@ -95,14 +95,14 @@ Public Class ClassUsb
 
     Function SendComm(ByVal c As Byte) As Boolean
         On Error Resume Next
-        If mud Is Nothing Then Return (False)
+        If mUsbDevice Is Nothing Then Return (False)
         Dim m_TL_Buff(63) As Byte
         m_TL_Buff(0) = c
-        mue = mud.EndPointOf(1)
-        mue.TimeOut = 5000
-        mue.XferMode = XMODE.BUFFERED
-        mue.XferSize = 64
-        SendComm = mue.XferData(m_TL_Buff, 64)
+        mEndPoint = mUsbDevice.EndPointOf(1)
+        mEndPoint.TimeOut = 5000
+        mEndPoint.XferMode = XMODE.BUFFERED
+        mEndPoint.XferSize = 64
+        SendComm = mEndPoint.XferData(m_TL_Buff, 64)
         If (SendComm = True) Then
             Exit Function
         End If
@@ -111,7 +111,7 @@ Public Class ClassUsb
 
     Function SendComm(ByVal c As Byte, ByVal a As Long, ByVal l As Long) As Boolean
         On Error Resume Next
-        If mud Is Nothing Then Return (False)
+        If mUsbDevice Is Nothing Then Return (False)
         Dim m_TL_Buff(63) As Byte
         m_TL_Buff(0) = c
         ' Fields are big-endian. For example, a = &H12345678 is sent as 12 34 56 78 in bytes 1 to
@@ -127,11 +127,11 @@ Public Class ClassUsb
         m_TL_Buff(7) = (l Mod &H10000) \ &H100
         m_TL_Buff(8) = l Mod &H100
 
-        mue = mud.EndPointOf(1)
-        mue.TimeOut = 5000
-        mue.XferMode = XMODE.BUFFERED
-        mue.XferSize = 64
-        SendComm = mue.XferData(m_TL_Buff, 64)
+        mEndPoint = mUsbDevice.EndPointOf(1)
+        mEndPoint.TimeOut = 5000
+        mEndPoint.XferMode = XMODE.BUFFERED
+        mEndPoint.XferSize = 64
+        SendComm = mEndPoint.XferData(m_TL_Buff, 64)
         If (SendComm = True) Then
             Exit Function
         End If
@@ -140,7 +140,7 @@ Public Class ClassUsb
 
     Function SendComm(ByVal c As Byte, ByVal a As Long, ByVal l As Long, ByVal m As Long) As Boolean
         On Error Resume Next
-        If mud Is Nothing Then Return (False)
+        If mUsbDevice Is Nothing Then Return (False)
         Dim m_TL_Buff(63) As Byte
         m_TL_Buff(0) = c
         m_TL_Buff(1) = a \ &H1000000
@@ -157,11 +157,11 @@ Public Class ClassUsb
         m_TL_Buff(11) = m \ &H100
         m_TL_Buff(12) = m Mod &H100
 
-        mue = mud.EndPointOf(1)
-        mue.TimeOut = 5000
-        mue.XferMode = XMODE.BUFFERED
-        mue.XferSize = 64
-        SendComm = mue.XferData(m_TL_Buff, 64)
+        mEndPoint = mUsbDevice.EndPointOf(1)
+        mEndPoint.TimeOut = 5000
+        mEndPoint.XferMode = XMODE.BUFFERED
+        mEndPoint.XferSize = 64
+        SendComm = mEndPoint.XferData(m_TL_Buff, 64)
         If (SendComm = True) Then
             Exit Function
         End If
@@ -171,7 +171,7 @@ Public Class ClassUsb
 
     Function SendComm(ByVal c As Byte, ByVal a As Long, ByVal l As Long, ByVal m As Long, ByVal p As Long) As Boolean
         On Error Resume Next
-        If mud Is Nothing Then Return (False)
+        If mUsbDevice Is Nothing Then Return (False)
         Dim m_TL_Buff(63) As Byte
         m_TL_Buff(0) = c
         m_TL_Buff(1) = a \ &H1000000
@@ -190,11 +190,11 @@ Public Class ClassUsb
         m_TL_Buff(13) = p \ &H100
         m_TL_Buff(14) = p Mod &H100
 
-        mue = mud.EndPointOf(1)
-        mue.TimeOut = 5000
-        mue.XferMode = XMODE.BUFFERED
-        mue.XferSize = 64
-        SendComm = mue.XferData(m_TL_Buff, 64)
+        mEndPoint = mUsbDevice.EndPointOf(1)
+        mEndPoint.TimeOut = 5000
+        mEndPoint.XferMode = XMODE.BUFFERED
+        mEndPoint.XferSize = 64
+        SendComm = mEndPoint.XferData(m_TL_Buff, 64)
         If (SendComm = True) Then
             Exit Function
         End If
@@ -203,7 +203,7 @@ Public Class ClassUsb
 
     Function SendComm(ByVal c As Byte, ByVal a As Long, ByVal l As Long, ByVal m As Long, ByVal p As Long, ByVal t As Long) As Boolean
         On Error Resume Next
-        If mud Is Nothing Then Return (False)
+        If mUsbDevice Is Nothing Then Return (False)
         Dim m_TL_Buff(63) As Byte
         m_TL_Buff(0) = c
         m_TL_Buff(1) = a \ &H1000000
@@ -224,11 +224,11 @@ Public Class ClassUsb
 
         m_TL_Buff(15) = t Mod &H100
 
-        mue = mud.EndPointOf(1)
-        mue.TimeOut = 5000
-        mue.XferMode = XMODE.BUFFERED
-        mue.XferSize = 64
-        SendComm = mue.XferData(m_TL_Buff, 64)
+        mEndPoint = mUsbDevice.EndPointOf(1)
+        mEndPoint.TimeOut = 5000
+        mEndPoint.XferMode = XMODE.BUFFERED
+        mEndPoint.XferSize = 64
+        SendComm = mEndPoint.XferData(m_TL_Buff, 64)
         If (SendComm = True) Then
             Exit Function
         End If
@@ -237,7 +237,7 @@ Public Class ClassUsb
 
     Function SendComm(ByVal c As Byte, ByVal a As Long, ByVal l As Long, ByVal m As Long, ByVal p As Long, ByVal t As Long, ByVal d() As Byte) As Boolean
         On Error Resume Next
-        If mud Is Nothing Then Return (False)
+        If mUsbDevice Is Nothing Then Return (False)
         Dim m_TL_Buff(63) As Byte
         m_TL_Buff(0) = c
         m_TL_Buff(1) = a \ &H1000000
@@ -264,11 +264,11 @@ Public Class ClassUsb
         If le > 48 Then le = 48
         Array.Copy(d, 0, m_TL_Buff, 16, le)
 
-        mue = mud.EndPointOf(1)
-        mue.TimeOut = 5000
-        mue.XferMode = XMODE.BUFFERED
-        mue.XferSize = 64
-        SendComm = mue.XferData(m_TL_Buff, 64)
+        mEndPoint = mUsbDevice.EndPointOf(1)
+        mEndPoint.TimeOut = 5000
+        mEndPoint.XferMode = XMODE.BUFFERED
+        mEndPoint.XferSize = 64
+        SendComm = mEndPoint.XferData(m_TL_Buff, 64)
         If (SendComm = True) Then
             Exit Function
         End If
@@ -277,17 +277,17 @@ Public Class ClassUsb
 
     Function SendComm(ByVal c As Byte, ByVal d() As Byte) As Boolean
         On Error Resume Next
-        If mud Is Nothing Then Return (False)
+        If mUsbDevice Is Nothing Then Return (False)
         Dim m_TL_Buff(63) As Byte
         m_TL_Buff(0) = c
         Dim le As Integer = d.Length
         If le > 48 Then le = 48
         Array.Copy(d, 0, m_TL_Buff, 16, le)
-        mue = mud.EndPointOf(1)
-        mue.TimeOut = 5000
-        mue.XferMode = XMODE.BUFFERED
-        mue.XferSize = 64
-        SendComm = mue.XferData(m_TL_Buff, 64)
+        mEndPoint = mUsbDevice.EndPointOf(1)
+        mEndPoint.TimeOut = 5000
+        mEndPoint.XferMode = XMODE.BUFFERED
+        mEndPoint.XferSize = 64
+        SendComm = mEndPoint.XferData(m_TL_Buff, 64)
         If (SendComm = True) Then
             Exit Function
         End If
@@ -296,34 +296,34 @@ Public Class ClassUsb
 
     Function RecComm() As Boolean
         On Error Resume Next
-        If mud Is Nothing Then Return (False)
+        If mUsbDevice Is Nothing Then Return (False)
         Dim m_TL_Buff(63) As Byte
-        mue = mud.EndPointOf(&H81)
-        mue.TimeOut = 5000
-        mue.XferMode = XMODE.BUFFERED
-        mue.XferSize = 64
-        RecComm = mue.XferData(m_TL_Buff, 64)
+        mEndPoint = mUsbDevice.EndPointOf(&H81)
+        mEndPoint.TimeOut = 5000
+        mEndPoint.XferMode = XMODE.BUFFERED
+        mEndPoint.XferSize = 64
+        RecComm = mEndPoint.XferData(m_TL_Buff, 64)
     End Function
     Function RecComm(ByRef c As Byte) As Boolean
         On Error Resume Next
-        If mud Is Nothing Then Return (False)
+        If mUsbDevice Is Nothing Then Return (False)
         Dim m_TL_Buff(63) As Byte
-        mue = mud.EndPointOf(&H81)
-        mue.TimeOut = 5000
-        mue.XferMode = XMODE.BUFFERED
-        mue.XferSize = 64
-        RecComm = mue.XferData(m_TL_Buff, 64)
+        mEndPoint = mUsbDevice.EndPointOf(&H81)
+        mEndPoint.TimeOut = 5000
+        mEndPoint.XferMode = XMODE.BUFFERED
+        mEndPoint.XferSize = 64
+        RecComm = mEndPoint.XferData(m_TL_Buff, 64)
         c = m_TL_Buff(0)
     End Function
     Function RecComm(ByRef c As Byte, ByRef a As Long, ByRef l As Long) As Boolean
         On Error Resume Next
-        If mud Is Nothing Then Return (False)
+        If mUsbDevice Is Nothing Then Return (False)
         Dim m_TL_Buff(63) As Byte
-        mue = mud.EndPointOf(&H81)
-        mue.TimeOut = 5000
-        mue.XferMode = XMODE.BUFFERED
-        mue.XferSize = 64
-        RecComm = mue.XferData(m_TL_Buff, 64)
+        mEndPoint = mUsbDevice.EndPointOf(&H81)
+        mEndPoint.TimeOut = 5000
+        mEndPoint.XferMode = XMODE.BUFFERED
+        mEndPoint.XferSize = 64
+        RecComm = mEndPoint.XferData(m_TL_Buff, 64)
         c = m_TL_Buff(0)
         ' Fields are decoded whether or not the transfer succeeded, so check the return value
         ' before using them.
@@ -334,13 +334,13 @@ Public Class ClassUsb
 
     Function RecComm(ByRef c As Byte, ByRef a As Long, ByRef l As Long, ByRef m As Long) As Boolean
         On Error Resume Next
-        If mud Is Nothing Then Return (False)
+        If mUsbDevice Is Nothing Then Return (False)
         Dim m_TL_Buff(63) As Byte
-        mue = mud.EndPointOf(&H81)
-        mue.TimeOut = 5000
-        mue.XferMode = XMODE.BUFFERED
-        mue.XferSize = 64
-        RecComm = mue.XferData(m_TL_Buff, 64)
+        mEndPoint = mUsbDevice.EndPointOf(&H81)
+        mEndPoint.TimeOut = 5000
+        mEndPoint.XferMode = XMODE.BUFFERED
+        mEndPoint.XferSize = 64
+        RecComm = mEndPoint.XferData(m_TL_Buff, 64)
         c = m_TL_Buff(0)
         a = CLng(m_TL_Buff(1)) * &H1000000 + CLng(m_TL_Buff(2)) * &H10000 + CLng(m_TL_Buff(3)) * &H100 + CLng(m_TL_Buff(4))
         l = CLng(m_TL_Buff(5)) * &H1000000 + CLng(m_TL_Buff(6)) * &H10000 + CLng(m_TL_Buff(7)) * &H100 + CLng(m_TL_Buff(8))
@@ -350,13 +350,13 @@ Public Class ClassUsb
 
     Function RecComm(ByRef c As Byte, ByRef a As Long, ByRef l As Long, ByRef m As Long, ByRef p As Long) As Boolean
         On Error Resume Next
-        If mud Is Nothing Then Return (False)
+        If mUsbDevice Is Nothing Then Return (False)
         Dim m_TL_Buff(63) As Byte
-        mue = mud.EndPointOf(&H81)
-        mue.TimeOut = 5000
-        mue.XferMode = XMODE.BUFFERED
-        mue.XferSize = 64
-        RecComm = mue.XferData(m_TL_Buff, 64)
+        mEndPoint = mUsbDevice.EndPointOf(&H81)
+        mEndPoint.TimeOut = 5000
+        mEndPoint.XferMode = XMODE.BUFFERED
+        mEndPoint.XferSize = 64
+        RecComm = mEndPoint.XferData(m_TL_Buff, 64)
         c = m_TL_Buff(0)
         a = CLng(m_TL_Buff(1)) * &H1000000 + CLng(m_TL_Buff(2)) * &H10000 + CLng(m_TL_Buff(3)) * &H100 + CLng(m_TL_Buff(4))
         l = CLng(m_TL_Buff(5)) * &H1000000 + CLng(m_TL_Buff(6)) * &H10000 + CLng(m_TL_Buff(7)) * &H100 + CLng(m_TL_Buff(8))
@@ -366,13 +366,13 @@ Public Class ClassUsb
 
     Function RecComm(ByRef c As Byte, ByRef a As Long, ByRef l As Long, ByRef m As Long, ByRef p As Long, ByRef t As Long) As Boolean
         On Error Resume Next
-        If mud Is Nothing Then Return (False)
+        If mUsbDevice Is Nothing Then Return (False)
         Dim m_TL_Buff(63) As Byte
-        mue = mud.EndPointOf(&H81)
-        mue.TimeOut = 5000
-        mue.XferMode = XMODE.BUFFERED
-        mue.XferSize = 64
-        RecComm = mue.XferData(m_TL_Buff, 64)
+        mEndPoint = mUsbDevice.EndPointOf(&H81)
+        mEndPoint.TimeOut = 5000
+        mEndPoint.XferMode = XMODE.BUFFERED
+        mEndPoint.XferSize = 64
+        RecComm = mEndPoint.XferData(m_TL_Buff, 64)
         c = m_TL_Buff(0)
         a = CLng(m_TL_Buff(1)) * &H1000000 + CLng(m_TL_Buff(2)) * &H10000 + CLng(m_TL_Buff(3)) * &H100 + CLng(m_TL_Buff(4))
         l = CLng(m_TL_Buff(5)) * &H1000000 + CLng(m_TL_Buff(6)) * &H10000 + CLng(m_TL_Buff(7)) * &H100 + CLng(m_TL_Buff(8))
@@ -383,13 +383,13 @@ Public Class ClassUsb
 
     Function RecComm(ByRef c As Byte, ByRef a As Long, ByRef l As Long, ByRef m As Long, ByRef p As Long, ByRef t As Long, ByRef d() As Byte) As Boolean
         On Error Resume Next
-        If mud Is Nothing Then Return (False)
+        If mUsbDevice Is Nothing Then Return (False)
         Dim m_TL_Buff(63) As Byte
-        mue = mud.EndPointOf(&H81)
-        mue.TimeOut = 5000
-        mue.XferMode = XMODE.BUFFERED
-        mue.XferSize = 64
-        RecComm = mue.XferData(m_TL_Buff, 64)
+        mEndPoint = mUsbDevice.EndPointOf(&H81)
+        mEndPoint.TimeOut = 5000
+        mEndPoint.XferMode = XMODE.BUFFERED
+        mEndPoint.XferSize = 64
+        RecComm = mEndPoint.XferData(m_TL_Buff, 64)
         c = m_TL_Buff(0)
         a = CLng(m_TL_Buff(1)) * &H1000000 + CLng(m_TL_Buff(2)) * &H10000 + CLng(m_TL_Buff(3)) * &H100 + CLng(m_TL_Buff(4))
         l = CLng(m_TL_Buff(5)) * &H1000000 + CLng(m_TL_Buff(6)) * &H10000 + CLng(m_TL_Buff(7)) * &H100 + CLng(m_TL_Buff(8))
