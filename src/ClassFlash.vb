@@ -123,12 +123,11 @@ Public Class ClassFlash
     Public Function ReadFlashConfig() As gErr
         Dim err As gErr = gErr.ssNormal
         Dim setting As New gSettingStructure
-        Dim bResult As Boolean
 
         DefaultOption(setting)
         err = ReadFlashConfig(setting.SrByte)
         If err = gErr.ssNormal Then
-            bResult = SaveOption(setting)
+            SaveOption(setting)
         End If
         Me.mReport.Err = err
         Return err
@@ -161,21 +160,19 @@ Public Class ClassFlash
 
     'PulseNor周期=6/SpiSpeed  TimeOutNor=100000
     Private Function ReadFlashConfig(ByRef buf() As Byte) As gErr
-        Dim err As gErr
         Dim Command As Byte
         Dim bo As Boolean
         Try
-            err = gErr.ssNormal
             bo = clsUsb.SetTimeOut(mDevOpt.PulseNor, mDevOpt.TimeOutNor, 0)
-            Dim mCe As Int64
+            Dim ce As Int64
             Dim nSector As Int64
-            mCe = 0
+            ce = 0
             nSector = 1
-            Dim pObjectPointer As Int64
-            pObjectPointer = mDevOpt.MultiDevice
-            bo = clsUsb.SelectChipCe(gChips.sChipsNormalFlash, mCe)
-            mReport.Ce = mCe
-            bo = clsUsb.SendComm(52, 0, 0, pObjectPointer, 0, nSector)
+            Dim multiDevice As Int64
+            multiDevice = mDevOpt.MultiDevice
+            bo = clsUsb.SelectChipCe(gChips.sChipsNormalFlash, ce)
+            mReport.Ce = ce
+            bo = clsUsb.SendComm(52, 0, 0, multiDevice, 0, nSector)
             bo = clsUsb.RecComm(Command, 0, 0, 0, 0, 0, buf)
             If bo And Command = 1 Then
                 Return gErr.ssNormal
@@ -189,22 +186,20 @@ Public Class ClassFlash
     End Function
 
     Private Function WriteFlashConfig(ByVal buf() As Byte) As gErr
-        Dim err As gErr
         Dim Command As Byte
         Dim bo As Boolean
 
         Try
-            err = gErr.ssNormal
             bo = clsUsb.SetTimeOut(mDevOpt.PulseNor, mDevOpt.TimeOutNor, 0)
-            Dim mCe As Int64
+            Dim ce As Int64
             Dim nSector As Int64
-            mCe = 0
+            ce = 0
             nSector = 1
-            Dim pObjectPointer As Int64
-            pObjectPointer = mDevOpt.MultiDevice
-            bo = clsUsb.SelectChipCe(gChips.sChipsNormalFlash, mCe)
-            mReport.Ce = mCe
-            bo = clsUsb.SendComm(51, 0, 0, pObjectPointer, 0, nSector, buf)
+            Dim multiDevice As Int64
+            multiDevice = mDevOpt.MultiDevice
+            bo = clsUsb.SelectChipCe(gChips.sChipsNormalFlash, ce)
+            mReport.Ce = ce
+            bo = clsUsb.SendComm(51, 0, 0, multiDevice, 0, nSector, buf)
             bo = clsUsb.RecComm(Command)
             If bo And Command = 1 Then
                 Return gErr.ssNormal
@@ -223,20 +218,20 @@ Public Class ClassFlash
 
         Try
             ret = gErr.ssNormal
-            Dim mCe As Int64
+            Dim ce As Int64
             Dim nSector As Int64
-            mCe = 0
+            ce = 0
             nSector = 1
-            Dim pObjectPointer As Int64
-            pObjectPointer = mDevOpt.MultiDevice
-            bo = clsUsb.SelectChipCe(gChips.sChipsNormalFlash, mCe)
-            mReport.Ce = mCe
+            Dim multiDevice As Int64
+            multiDevice = mDevOpt.MultiDevice
+            bo = clsUsb.SelectChipCe(gChips.sChipsNormalFlash, ce)
+            mReport.Ce = ce
 
             ReDim buf(1)
             buf(0) = 0
             buf(1) = 0
 
-            bo = clsUsb.SendComm(50, 0, 0, pObjectPointer, 0, nSector, buf)
+            bo = clsUsb.SendComm(50, 0, 0, multiDevice, 0, nSector, buf)
             bo = clsUsb.RecComm(Command)
 
             If bo And (Command = 1) Then
