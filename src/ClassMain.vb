@@ -695,16 +695,12 @@ Public Class ClassMain
 
 
     ''' <summary>
-    ''' Returns the form's own result. The initial value is always overwritten.
+    ''' Returns the form's own result.
     ''' </summary>
     Public Function DisplayForm() As gErr
-        Dim functionReturnValue As gErr = gErr.DllPleaseSelect
-
         InitConst()
         frmSetting.DevOpt = mDevOpt
-        functionReturnValue = frmSetting.DisplayForm()
-
-        Return functionReturnValue
+        Return frmSetting.DisplayForm()
     End Function
 
     ''' <summary>
@@ -753,7 +749,7 @@ Public Class ClassMain
     ''' </summary>
     Public Function ReadFlashConfig() As gErr
 
-        Dim functionReturnValue As gErr = gErr.DllPleaseSelect
+        Dim result As gErr
 
         InitConst()
         InitReports()
@@ -765,7 +761,7 @@ Public Class ClassMain
             .Reports = mReport
             .ClsId = mClsId
 
-            functionReturnValue = .ReadFlashConfig()
+            result = .ReadFlashConfig()
 
             ' Without this step, Reports would still hold the blank report from InitReports and
             ' not what the operation recorded.
@@ -773,7 +769,7 @@ Public Class ClassMain
         End With
 
 
-        Return functionReturnValue
+        Return result
     End Function
 
     ''' <summary>
@@ -781,7 +777,7 @@ Public Class ClassMain
     ''' </summary>
     Public Function WriteFlashConfig() As gErr
 
-        Dim functionReturnValue As gErr = gErr.DllPleaseSelect
+        Dim result As gErr
 
         InitConst()
         InitReports()
@@ -791,12 +787,12 @@ Public Class ClassMain
             .DevOpt = mDevOpt
             .Reports = mReport
             .ClsId = mClsId
-            functionReturnValue = .WriteFlashConfig()
+            result = .WriteFlashConfig()
 
             mReport = .Reports
         End With
 
-        Return functionReturnValue
+        Return result
     End Function
 
     ''' <summary>
@@ -804,7 +800,7 @@ Public Class ClassMain
     ''' </summary>
     Public Function UnlockSectorNor() As gErr
 
-        Dim functionReturnValue As gErr = gErr.DllPleaseSelect
+        Dim result As gErr
 
         InitConst()
         InitReports()
@@ -814,12 +810,12 @@ Public Class ClassMain
             .DevOpt = mDevOpt
             .Reports = mReport
             .ClsId = mClsId
-            functionReturnValue = .UnlockSectorNor()
+            result = .UnlockSectorNor()
 
             mReport = .Reports
         End With
 
-        Return functionReturnValue
+        Return result
     End Function
 
 End Class
