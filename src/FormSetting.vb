@@ -234,14 +234,14 @@ Public Class FormSetting
     ''' them. The return value reports only whether the bits could be displayed.
     ''' </summary>
     Private Function LoadOption() As Boolean
-        Dim mSetFileOk As Boolean
-        mSetFileOk = clsFlash.LoadOption(mSetting)
-        If Not mSetFileOk Then
+        Dim ok As Boolean
+        ok = clsFlash.LoadOption(mSetting)
+        If Not ok Then
             clsFlash.DefaultOption(mSetting)
             clsFlash.SaveOption(mSetting)
         End If
-        mSetFileOk = DisplaySrBits(mSetting.SrByte)
-        Return mSetFileOk
+        ok = DisplaySrBits(mSetting.SrByte)
+        Return ok
     End Function
 
     ''' <summary>
@@ -249,16 +249,16 @@ Public Class FormSetting
     ''' the boxes show.
     ''' </summary>
     Public Function SaveOption() As Boolean
-        Dim mSetFileOk As Boolean
+        Dim ok As Boolean
         If mDllInit Then
             clsFlash.DefaultOption(mSetting)
         Else
-            mSetFileOk = GetSrBits(mSetting.SrByte)
+            ok = GetSrBits(mSetting.SrByte)
         End If
         ' This overwrites the GetSrBits result, so a failed bit read still saves mSetting
         ' unchanged.
-        mSetFileOk = clsFlash.SaveOption(mSetting)
-        Return mSetFileOk
+        ok = clsFlash.SaveOption(mSetting)
+        Return ok
     End Function
 
 #Region ""
@@ -490,107 +490,107 @@ Public Class FormSetting
     ''' Hover highlights the whole column of one editable bit: checkbox, name label and value label.
     ''' Only editable bits have these handlers.
     ''' </summary>
-    Private Sub TableLayoutPanel2_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs) Handles LabelSr2.MouseHover, CheckBoxSrBit2.MouseHover, LabelSrBit2.MouseHover
+    Private Sub SrBit2_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs) Handles LabelSr2.MouseHover, CheckBoxSrBit2.MouseHover, LabelSrBit2.MouseHover
         Me.CheckBoxSrBit2.BackColor = Color.LightGray
         Me.LabelSr2.BackColor = Color.LightGray
         Me.LabelSrBit2.BackColor = Color.LightGray
 
     End Sub
 
-    Private Sub TableLayoutPanel2_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles LabelSr2.MouseLeave, CheckBoxSrBit2.MouseLeave, LabelSrBit2.MouseLeave
+    Private Sub SrBit2_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles LabelSr2.MouseLeave, CheckBoxSrBit2.MouseLeave, LabelSrBit2.MouseLeave
         Me.CheckBoxSrBit2.BackColor = Color.Transparent
         Me.LabelSr2.BackColor = Color.Transparent
         Me.LabelSrBit2.BackColor = Color.Transparent
     End Sub
 
-    Private Sub TableLayoutPanel3_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs) Handles LabelSr3.MouseHover, CheckBoxSrBit3.MouseHover, LabelSrBit3.MouseHover
+    Private Sub SrBit3_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs) Handles LabelSr3.MouseHover, CheckBoxSrBit3.MouseHover, LabelSrBit3.MouseHover
         Me.CheckBoxSrBit3.BackColor = Color.LightGray
         Me.LabelSr3.BackColor = Color.LightGray
         Me.LabelSrBit3.BackColor = Color.LightGray
 
     End Sub
 
-    Private Sub TableLayoutPanel3_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles LabelSr3.MouseLeave, CheckBoxSrBit3.MouseLeave, LabelSrBit3.MouseLeave
+    Private Sub SrBit3_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles LabelSr3.MouseLeave, CheckBoxSrBit3.MouseLeave, LabelSrBit3.MouseLeave
         Me.CheckBoxSrBit3.BackColor = Color.Transparent
         Me.LabelSr3.BackColor = Color.Transparent
         Me.LabelSrBit3.BackColor = Color.Transparent
     End Sub
 
-    Private Sub TableLayoutPanel4_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs) Handles LabelSr4.MouseHover, CheckBoxSrBit4.MouseHover, LabelSrBit4.MouseHover
+    Private Sub SrBit4_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs) Handles LabelSr4.MouseHover, CheckBoxSrBit4.MouseHover, LabelSrBit4.MouseHover
         Me.CheckBoxSrBit4.BackColor = Color.LightGray
         Me.LabelSr4.BackColor = Color.LightGray
         Me.LabelSrBit4.BackColor = Color.LightGray
 
     End Sub
 
-    Private Sub TableLayoutPanel4_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles LabelSr4.MouseLeave, CheckBoxSrBit4.MouseLeave, LabelSrBit4.MouseLeave
+    Private Sub SrBit4_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles LabelSr4.MouseLeave, CheckBoxSrBit4.MouseLeave, LabelSrBit4.MouseLeave
 
         Me.CheckBoxSrBit4.BackColor = Color.Transparent
         Me.LabelSr4.BackColor = Color.Transparent
         Me.LabelSrBit4.BackColor = Color.Transparent
     End Sub
 
-    Private Sub TableLayoutPanel7_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs) Handles LabelSr7.MouseHover, CheckBoxSrBit7.MouseHover, LabelSrBit7.MouseHover
+    Private Sub SrBit7_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs) Handles LabelSr7.MouseHover, CheckBoxSrBit7.MouseHover, LabelSrBit7.MouseHover
         Me.CheckBoxSrBit7.BackColor = Color.LightGray
         Me.LabelSr7.BackColor = Color.LightGray
         Me.LabelSrBit7.BackColor = Color.LightGray
 
     End Sub
 
-    Private Sub TableLayoutPanel7_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles LabelSr7.MouseLeave, CheckBoxSrBit7.MouseLeave, LabelSrBit7.MouseLeave
+    Private Sub SrBit7_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles LabelSr7.MouseLeave, CheckBoxSrBit7.MouseLeave, LabelSrBit7.MouseLeave
         Me.CheckBoxSrBit7.BackColor = Color.Transparent
         Me.LabelSr7.BackColor = Color.Transparent
         Me.LabelSrBit7.BackColor = Color.Transparent
     End Sub
 
-    Private Sub TableLayoutPanel9_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs) Handles LabelSr9.MouseHover, CheckBoxSrBit9.MouseHover, LabelSrBit9.MouseHover
+    Private Sub SrBit9_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs) Handles LabelSr9.MouseHover, CheckBoxSrBit9.MouseHover, LabelSrBit9.MouseHover
         Me.CheckBoxSrBit9.BackColor = Color.LightGray
         Me.LabelSr9.BackColor = Color.LightGray
         Me.LabelSrBit9.BackColor = Color.LightGray
 
     End Sub
 
-    Private Sub TableLayoutPanel9_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles LabelSr9.MouseLeave, CheckBoxSrBit9.MouseLeave, LabelSrBit9.MouseLeave
+    Private Sub SrBit9_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles LabelSr9.MouseLeave, CheckBoxSrBit9.MouseLeave, LabelSrBit9.MouseLeave
         Me.CheckBoxSrBit9.BackColor = Color.Transparent
         Me.LabelSr9.BackColor = Color.Transparent
         Me.LabelSrBit9.BackColor = Color.Transparent
     End Sub
 
-    Private Sub TableLayoutPanel10_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs) Handles LabelSr10.MouseHover, CheckBoxSrBit10.MouseHover, LabelSrBit10.MouseHover
+    Private Sub SrBit10_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs) Handles LabelSr10.MouseHover, CheckBoxSrBit10.MouseHover, LabelSrBit10.MouseHover
         Me.CheckBoxSrBit10.BackColor = Color.LightGray
         Me.LabelSr10.BackColor = Color.LightGray
         Me.LabelSrBit10.BackColor = Color.LightGray
 
     End Sub
 
-    Private Sub TableLayoutPanel10_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles LabelSr10.MouseLeave, CheckBoxSrBit10.MouseLeave, LabelSrBit10.MouseLeave
+    Private Sub SrBit10_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles LabelSr10.MouseLeave, CheckBoxSrBit10.MouseLeave, LabelSrBit10.MouseLeave
         Me.CheckBoxSrBit10.BackColor = Color.Transparent
         Me.LabelSr10.BackColor = Color.Transparent
         Me.LabelSrBit10.BackColor = Color.Transparent
     End Sub
 
-    Private Sub TableLayoutPanel11_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs) Handles LabelSr11.MouseHover, CheckBoxSrBit11.MouseHover, LabelSrBit11.MouseHover
+    Private Sub SrBit11_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs) Handles LabelSr11.MouseHover, CheckBoxSrBit11.MouseHover, LabelSrBit11.MouseHover
         Me.CheckBoxSrBit11.BackColor = Color.LightGray
         Me.LabelSr11.BackColor = Color.LightGray
         Me.LabelSrBit11.BackColor = Color.LightGray
 
     End Sub
 
-    Private Sub TableLayoutPanel11_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles LabelSr11.MouseLeave, CheckBoxSrBit11.MouseLeave, LabelSrBit11.MouseLeave
+    Private Sub SrBit11_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles LabelSr11.MouseLeave, CheckBoxSrBit11.MouseLeave, LabelSrBit11.MouseLeave
         Me.CheckBoxSrBit11.BackColor = Color.Transparent
         Me.LabelSr11.BackColor = Color.Transparent
         Me.LabelSrBit11.BackColor = Color.Transparent
     End Sub
 
 
-    Private Sub TableLayoutPanel13_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs) Handles LabelSr13.MouseHover, CheckBoxSrBit13.MouseHover, LabelSrBit13.MouseHover
+    Private Sub SrBit13_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs) Handles LabelSr13.MouseHover, CheckBoxSrBit13.MouseHover, LabelSrBit13.MouseHover
         Me.CheckBoxSrBit13.BackColor = Color.LightGray
         Me.LabelSr13.BackColor = Color.LightGray
         Me.LabelSrBit13.BackColor = Color.LightGray
 
     End Sub
 
-    Private Sub TableLayoutPanel13_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles LabelSr13.MouseLeave, CheckBoxSrBit13.MouseLeave, LabelSrBit13.MouseLeave
+    Private Sub SrBit13_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles LabelSr13.MouseLeave, CheckBoxSrBit13.MouseLeave, LabelSrBit13.MouseLeave
         Me.CheckBoxSrBit13.BackColor = Color.Transparent
         Me.LabelSr13.BackColor = Color.Transparent
         Me.LabelSrBit13.BackColor = Color.Transparent
