@@ -74,10 +74,6 @@ Public Class ClassUsb
         mEndPoint.XferMode = XMODE.BUFFERED
         mEndPoint.XferSize = 64
         ParWrite = mEndPoint.XferData(d, 64)
-        If (ParWrite = True) Then
-            Exit Function
-        End If
-        ParWrite = False
     End Function
     Function ParRead(ByRef d() As Byte) As Boolean
         On Error Resume Next
@@ -87,10 +83,6 @@ Public Class ClassUsb
         mEndPoint.XferMode = XMODE.BUFFERED
         mEndPoint.XferSize = 64
         ParRead = mEndPoint.XferData(d, 64)
-        If (ParRead = True) Then
-            Exit Function
-        End If
-        ParRead = False
     End Function
 
     Function SendComm(ByVal c As Byte) As Boolean
@@ -103,10 +95,6 @@ Public Class ClassUsb
         mEndPoint.XferMode = XMODE.BUFFERED
         mEndPoint.XferSize = 64
         SendComm = mEndPoint.XferData(m_TL_Buff, 64)
-        If (SendComm = True) Then
-            Exit Function
-        End If
-        SendComm = False
     End Function
 
     Function SendComm(ByVal c As Byte, ByVal a As Long, ByVal l As Long) As Boolean
@@ -132,10 +120,6 @@ Public Class ClassUsb
         mEndPoint.XferMode = XMODE.BUFFERED
         mEndPoint.XferSize = 64
         SendComm = mEndPoint.XferData(m_TL_Buff, 64)
-        If (SendComm = True) Then
-            Exit Function
-        End If
-        SendComm = False
     End Function
 
     Function SendComm(ByVal c As Byte, ByVal a As Long, ByVal l As Long, ByVal m As Long) As Boolean
@@ -162,10 +146,6 @@ Public Class ClassUsb
         mEndPoint.XferMode = XMODE.BUFFERED
         mEndPoint.XferSize = 64
         SendComm = mEndPoint.XferData(m_TL_Buff, 64)
-        If (SendComm = True) Then
-            Exit Function
-        End If
-        SendComm = False
     End Function
 
 
@@ -195,10 +175,6 @@ Public Class ClassUsb
         mEndPoint.XferMode = XMODE.BUFFERED
         mEndPoint.XferSize = 64
         SendComm = mEndPoint.XferData(m_TL_Buff, 64)
-        If (SendComm = True) Then
-            Exit Function
-        End If
-        SendComm = False
     End Function
 
     Function SendComm(ByVal c As Byte, ByVal a As Long, ByVal l As Long, ByVal m As Long, ByVal p As Long, ByVal t As Long) As Boolean
@@ -229,10 +205,6 @@ Public Class ClassUsb
         mEndPoint.XferMode = XMODE.BUFFERED
         mEndPoint.XferSize = 64
         SendComm = mEndPoint.XferData(m_TL_Buff, 64)
-        If (SendComm = True) Then
-            Exit Function
-        End If
-        SendComm = False
     End Function
 
     Function SendComm(ByVal c As Byte, ByVal a As Long, ByVal l As Long, ByVal m As Long, ByVal p As Long, ByVal t As Long, ByVal d() As Byte) As Boolean
@@ -269,10 +241,6 @@ Public Class ClassUsb
         mEndPoint.XferMode = XMODE.BUFFERED
         mEndPoint.XferSize = 64
         SendComm = mEndPoint.XferData(m_TL_Buff, 64)
-        If (SendComm = True) Then
-            Exit Function
-        End If
-        SendComm = False
     End Function
 
     Function SendComm(ByVal c As Byte, ByVal d() As Byte) As Boolean
@@ -288,10 +256,6 @@ Public Class ClassUsb
         mEndPoint.XferMode = XMODE.BUFFERED
         mEndPoint.XferSize = 64
         SendComm = mEndPoint.XferData(m_TL_Buff, 64)
-        If (SendComm = True) Then
-            Exit Function
-        End If
-        SendComm = False
     End Function
 
     Function RecComm() As Boolean
